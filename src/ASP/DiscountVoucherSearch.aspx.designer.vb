@@ -9,6 +9,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
     Public Class ip_discountvouchersearch_aspx
         Inherits Global.IP_DiscountVoucherSearch
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -393,7 +394,6 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control8(ByVal __ctrl As Control)
-            Dim manager As ScriptManager
             Dim fromBox As TextBox, toBox As TextBox
             Dim typeList As DropDownList
             Dim searchButton As Button
@@ -401,8 +401,6 @@ Namespace ASP
             Dim discountRepeater As Repeater
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(8424, 548, True))
-            manager = Me.__BuildControlScriptManager1()
-            parser.AddParsedSubObject(manager)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "         <table class=""style1"" style=""padding: 3px;" & vbCrLf & "                        width:90%"">" & vbCrLf & "        <tr>" & vbCrLf & "            " & vbCrLf & "          <td style=""text-align: left; width:10%; "">From</td>" & vbCrLf & "            <td style=""width:10%; "">" & vbCrLf & "                "))
             fromBox = Me.__BuildControltxtfrom()
             parser.AddParsedSubObject(fromBox)
@@ -444,9 +442,12 @@ Namespace ASP
             Dim pageForm As New HtmlForm()
             form1 = pageForm
             pageForm.ID = "form1"
+            Dim manager As ScriptManager
             Dim panel As UpdatePanel
             Dim parser As IParserAccessor = pageForm
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(9507, 460, True))
+            manager = Me.__BuildControlScriptManager1()
+            parser.AddParsedSubObject(manager)
             panel = Me.__BuildControlupdatepanel1()
             parser.AddParsedSubObject(panel)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        </div>" & vbCrLf & "          " & vbCrLf & "    "))
