@@ -20,7 +20,7 @@ Partial Public Class IP_DiscountVoucherSearch
     End Sub
 
     Protected Sub btnadvsearch_Click(sender As Object, e As EventArgs) Handles btnadvsearch.Click
-        mhcode = Session("HoCode").ToString()
+        mhcode = Convert.ToString(Session("HoCode"))
         _genFun.CheckSession()
         _genFun.RunScript(Me, "setPageNation()", False)
         _genFun.RunScript(Me, "dateload()", False)
