@@ -20,7 +20,7 @@ stop() {
 trap stop EXIT
 trap 'exit 130' INT TERM
 
-"${as_postgres[@]}" "$pgbin/pg_ctl" -D "$state/pg" -m fast stop >/dev/null 2>&1 || true
+stop
 rm -rf "$state" && mkdir -p "$state"
 [ "$(id -u)" = 0 ] && chown postgres "$state"
 "${as_postgres[@]}" "$pgbin/initdb" -D "$state/pg" -A trust -U postgres >/dev/null
