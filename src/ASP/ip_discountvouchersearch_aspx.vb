@@ -91,19 +91,17 @@ Namespace ASP
             Head1 = head
             head.ID = "Head1"
             Dim meta As HtmlMeta = Me.__BuildControl__control2()
-            Dim title As HtmlTitle
-            Dim styleLink As HtmlLink, recordLink As HtmlLink, jqueryUiLink As HtmlLink, paginationLink As HtmlLink
             Dim parser As IParserAccessor = head
             parser.AddParsedSubObject(meta)
-            title = Me.__BuildControl__control3()
+            Dim title As HtmlTitle = Me.__BuildControl__control3()
             parser.AddParsedSubObject(title)
-            styleLink = Me.__BuildControl__control4()
+            Dim styleLink As HtmlLink = Me.__BuildControl__control4()
             parser.AddParsedSubObject(styleLink)
-            recordLink = Me.__BuildControl__control5()
+            Dim recordLink As HtmlLink = Me.__BuildControl__control5()
             parser.AddParsedSubObject(recordLink)
-            jqueryUiLink = Me.__BuildControl__control6()
+            Dim jqueryUiLink As HtmlLink = Me.__BuildControl__control6()
             parser.AddParsedSubObject(jqueryUiLink)
-            paginationLink = Me.__BuildControl__control7()
+            Dim paginationLink As HtmlLink = Me.__BuildControl__control7()
             parser.AddParsedSubObject(paginationLink)
             head.SetRenderMethodDelegate(New RenderMethod(AddressOf Me.__RenderHead1))
             Return head
@@ -358,19 +356,15 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control14(ByVal __ctrl As Control)
             Dim firstLiteral As DataBoundLiteralControl = Me.__BuildControl__control15()
-            Dim dmcHidden As HtmlInputHidden
-            Dim secondLiteral As DataBoundLiteralControl
-            Dim slnoHidden As HtmlInputHidden
-            Dim thirdLiteral As DataBoundLiteralControl
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(firstLiteral)
-            dmcHidden = Me.__BuildControl__control16()
+            Dim dmcHidden As HtmlInputHidden = Me.__BuildControl__control16()
             parser.AddParsedSubObject(dmcHidden)
-            secondLiteral = Me.__BuildControl__control17()
+            Dim secondLiteral As DataBoundLiteralControl = Me.__BuildControl__control17()
             parser.AddParsedSubObject(secondLiteral)
-            slnoHidden = Me.__BuildControl__control18()
+            Dim slnoHidden As HtmlInputHidden = Me.__BuildControl__control18()
             parser.AddParsedSubObject(slnoHidden)
-            thirdLiteral = Me.__BuildControl__control19()
+            Dim thirdLiteral As DataBoundLiteralControl = Me.__BuildControl__control19()
             parser.AddParsedSubObject(thirdLiteral)
         End Sub
 
@@ -394,36 +388,31 @@ Namespace ASP
 
         <DebuggerNonUserCode()>
         Private Sub __BuildControl__control8(ByVal __ctrl As Control)
-            Dim fromBox As TextBox, toBox As TextBox
-            Dim typeList As DropDownList
-            Dim searchButton As Button
-            Dim receiptBox As TextBox, patientNoBox As TextBox, nameBox As TextBox
-            Dim discountRepeater As Repeater
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(8424, 548, True))
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "         <table class=""style1"" style=""padding: 3px;" & vbCrLf & "                        width:90%"">" & vbCrLf & "        <tr>" & vbCrLf & "            " & vbCrLf & "          <td style=""text-align: left; width:10%; "">From</td>" & vbCrLf & "            <td style=""width:10%; "">" & vbCrLf & "                "))
-            fromBox = Me.__BuildControltxtfrom()
+            Dim fromBox As TextBox = Me.__BuildControltxtfrom()
             parser.AddParsedSubObject(fromBox)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            </td>" & vbCrLf & "            <td  style=""text-align: left; width:10%; "">To</td>" & vbCrLf & "            <td style=""width:10%; "">" & vbCrLf & "                "))
-            toBox = Me.__BuildControltxtto()
+            Dim toBox As TextBox = Me.__BuildControltxtto()
             parser.AddParsedSubObject(toBox)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            </td>" & vbCrLf & "            <td  style=""text-align: left; width:5%; "">" & vbCrLf & "                Type" & vbCrLf & "            </td>" & vbCrLf & "            <td>" & vbCrLf & "                "))
-            typeList = Me.__BuildControldrplist()
+            Dim typeList As DropDownList = Me.__BuildControldrplist()
             parser.AddParsedSubObject(typeList)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            </td>  " & vbCrLf & "            <td style=""text-align:right"">" & vbCrLf & "                "))
-            searchButton = Me.__BuildControlbtnadvsearch()
+            Dim searchButton As Button = Me.__BuildControlbtnadvsearch()
             parser.AddParsedSubObject(searchButton)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            </td>" & vbCrLf & "             </tr>" & vbCrLf & vbCrLf & "             <tr>" & vbCrLf & vbCrLf & "                 <td style=""text-align: left; width:10%; ""> Receipt #</td>" & vbCrLf & "          <td style=""width:10%; "">" & vbCrLf & "              "))
-            receiptBox = Me.__BuildControltxtreceipt()
+            Dim receiptBox As TextBox = Me.__BuildControltxtreceipt()
             parser.AddParsedSubObject(receiptBox)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "          </td>" & vbCrLf & "         <td style=""text-align: left; width:10%; "">" & vbCrLf & "             Patient ID" & vbCrLf & "         </td>" & vbCrLf & "         <td style=""width:10%; "">" & vbCrLf & "          "))
-            patientNoBox = Me.__BuildControltxtpatno()
+            Dim patientNoBox As TextBox = Me.__BuildControltxtpatno()
             parser.AddParsedSubObject(patientNoBox)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "         </td>        " & vbCrLf & "                   " & vbCrLf & "            <td style="" padding-left: 3px; text-align: left; width:18%; ""> " & vbCrLf & "             Patient Name" & vbCrLf & "            </td>" & vbCrLf & "            <td>" & vbCrLf & "                "))
-            nameBox = Me.__BuildControltxtname()
+            Dim nameBox As TextBox = Me.__BuildControltxtname()
             parser.AddParsedSubObject(nameBox)
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(8972, 535, True))
-            discountRepeater = Me.__BuildControlrptdiscount()
+            Dim discountRepeater As Repeater = Me.__BuildControlrptdiscount()
             parser.AddParsedSubObject(discountRepeater)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "              </div>" & vbCrLf & "             </div>                 " & vbCrLf & "            </div>" & vbCrLf & "    "))
         End Sub
@@ -442,13 +431,11 @@ Namespace ASP
             Dim pageForm As New HtmlForm()
             form1 = pageForm
             pageForm.ID = "form1"
-            Dim manager As ScriptManager
-            Dim panel As UpdatePanel
             Dim parser As IParserAccessor = pageForm
             parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(9507, 460, True))
-            manager = Me.__BuildControlScriptManager1()
+            Dim manager As ScriptManager = Me.__BuildControlScriptManager1()
             parser.AddParsedSubObject(manager)
-            panel = Me.__BuildControlupdatepanel1()
+            Dim panel As UpdatePanel = Me.__BuildControlupdatepanel1()
             parser.AddParsedSubObject(panel)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        </div>" & vbCrLf & "          " & vbCrLf & "    "))
             Return pageForm
@@ -457,14 +444,12 @@ Namespace ASP
         <DebuggerNonUserCode()>
         Private Sub __BuildControlTree(ByVal __ctrl As ip_discountvouchersearch_aspx)
             Me.InitializeCulture()
-            Dim head As HtmlHead
-            Dim pageForm As HtmlForm
             Dim parser As IParserAccessor = __ctrl
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf))
-            head = Me.__BuildControlHead1()
+            Dim head As HtmlHead = Me.__BuildControlHead1()
             parser.AddParsedSubObject(head)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "<body>" & vbCrLf & "    "))
-            pageForm = Me.__BuildControlform1()
+            Dim pageForm As HtmlForm = Me.__BuildControlform1()
             parser.AddParsedSubObject(pageForm)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "</body>" & vbCrLf & "</html>" & vbCrLf))
         End Sub
