@@ -272,7 +272,7 @@ Namespace ASP
             Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(IIf(container.DataItem("IRC_CANCEL").ToString() = "C", "style='color:Red;font-weight:bold;'", ""), CultureInfo.CurrentCulture))
             target.SetDataBoundString(1, Convert.ToString(container.DataItem("IR_NO"), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(2, Convert.ToString(DataBinder.Eval(container.DataItem, "IRD_DATE", "{0:dd/MM/yyyy}"), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(2, DataBinder.Eval(container.DataItem, "IRD_DATE", "{0:dd/MM/yyyy}"))
         End Sub
 
         <DebuggerNonUserCode()>
@@ -345,8 +345,8 @@ Namespace ASP
             Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
             target.SetDataBoundString(0, Convert.ToString(container.DataItem("PT_NO"), CultureInfo.CurrentCulture))
             target.SetDataBoundString(1, Convert.ToString(container.DataItem("PTC_PTNAME"), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(2, Convert.ToString(String.Format("{0:f2}", container.DataItem("DMN_NETAMT")), CultureInfo.CurrentCulture))
-            target.SetDataBoundString(3, Convert.ToString(String.Format("{0:f2}", container.DataItem("IRN_DISCOUNT")), CultureInfo.CurrentCulture))
+            target.SetDataBoundString(2, String.Format("{0:f2}", container.DataItem("DMN_NETAMT")))
+            target.SetDataBoundString(3, String.Format("{0:f2}", container.DataItem("IRN_DISCOUNT")))
             target.SetDataBoundString(4, Convert.ToString(IIf(container.DataItem("DMC_CACR").ToString() = "C", "Cash", "Credit"), CultureInfo.CurrentCulture))
             target.SetDataBoundString(5, Convert.ToString(container.DataItem("IRC_DESC"), CultureInfo.CurrentCulture))
             target.SetDataBoundString(6, Convert.ToString(container.DataItem("usc_name"), CultureInfo.CurrentCulture))
